@@ -60,13 +60,13 @@ Public Class FormTests
     <Fact>
     Public Sub GetShowsThePageMarkupAndAddress()
         Dim page As String = "<html><body><h1>Week 15</h1></body></html>"
-        Answer = Function(url) If(url.AbsolutePath = "/page.html", page, Nothing)
+        Answer = Function(url) If(url.AbsolutePath = "/", page, Nothing)
         Using form As New Week1502.frmMain()
             form.Show()
-            form.txtURL.Text = "http://127.0.0.1:" & port & "/page.html"
+            form.txtURL.Text = "http://127.0.0.1:" & port
             form.btnGet.PerformClick()
             Assert.Equal(page, form.txtHTML.Text)
-            Assert.Equal("http://127.0.0.1:" & port & "/page.html", form.txtURL.Text)
+            Assert.Equal("http://127.0.0.1:" & port & "/", form.txtURL.Text)
         End Using
     End Sub
 

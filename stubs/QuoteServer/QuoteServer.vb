@@ -40,7 +40,6 @@ Module QuoteServer
                     Select Case field
                         Case "n"c : fields.Add(ControlChars.Quote & cells(1).Trim() & ControlChars.Quote)
                         Case "l"c : fields.Add(cells(2).Trim())
-                        Case Else : fields.Add("N/A")
                     End Select
                 Next
                 Return String.Join(",", fields)

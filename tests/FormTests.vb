@@ -1,5 +1,5 @@
-' The forms as the program builds them, shown, against an HttpListener on 127.0.0.1 that answers each
-' request through Answer (Nothing gives 404). frmQuote reaches it as its proxy.
+' The forms as the program builds them, shown, against an HttpListener that they reach at 127.0.0.1
+' (frmQuote as its proxy) and that answers each request through Answer (Nothing gives 404).
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Windows.Forms

@@ -33,7 +33,9 @@ Partial Public Class frmMain
     Private Sub axBrowser_DownloadComplete(ByVal sender As Object, ByVal e As System.EventArgs) Handles axBrowser.DownloadComplete
         Dim doc As mshtml.HTMLDocumentClass
 
-        doc = CType(axBrowser.Document, mshtml.HTMLDocumentClass)
+        ' The control also raises this before a document is in place, or for a document that isn't HTML.
+        doc = TryCast(axBrowser.Document, mshtml.HTMLDocumentClass)
+        If doc Is Nothing Then Exit Sub
         ' This is the parsed document serialised again, not the raw bytes received.
         txtHTML.Text = doc.documentElement.outerHTML
         txtURL.Text = doc.url

@@ -32,7 +32,7 @@ Partial Public Class frmQuote
 		Dim strExtraParams As String
 		Dim url As String
 		Dim request As WebRequest
-		Dim response As WebResponse
+		Dim response As WebResponse = Nothing
 		Dim sr As StreamReader
 		Dim result As String
 
@@ -62,6 +62,10 @@ Partial Public Class frmQuote
 		Catch ex As Exception
 			' Any failure lands here; the timer stays on, so the next tick retries.
 			lblResult.Text = "Quote not available"
+			' An error status throws with its response, which holds the connection like any other.
+			If response Is Nothing AndAlso TypeOf ex Is WebException Then response = CType(ex, WebException).Response
+		Finally
+			If response IsNot Nothing Then response.Close()
 		End Try
 	End Sub
 

@@ -64,6 +64,7 @@ Public Class FormTests
         Using form As New Week1502.frmMain()
             form.Show()
             form.txtURL.Text = "http://127.0.0.1:" & port
+            ' The first Get on a new window, when DownloadComplete comes before any document is in place.
             form.btnGet.PerformClick()
             Assert.Equal(page, form.txtHTML.Text)
             Assert.Equal("http://127.0.0.1:" & port & "/", form.txtURL.Text)

@@ -25,9 +25,12 @@ Namespace Global.AxSHDocVw
         Public Event DownloadComplete As EventHandler
 
         ' A failed fetch gives a short error page for the address asked for, as the browser does.
+        ' DownloadComplete comes once before the new document is in place, as the control raises it,
+        ' when Document is still Nothing on the first navigation, and again once it is.
         Public Sub Navigate2(ByVal URL As String)
             Dim address As String = URL
             Dim html As String
+            RaiseEvent DownloadComplete(Me, EventArgs.Empty)
             Try
                 Using response As WebResponse = WebRequest.Create(URL).GetResponse()
                     Using reader As New StreamReader(response.GetResponseStream())
